@@ -39,7 +39,6 @@ Public Class Form1
         Dim X0 As Double '軸方向座標値
         Dim X As Double '軸方向座標
         Dim Y As Double '直角方向座標
-        Dim kei As Double '系指定
         Dim fai1 As Double
         Dim N1 As Double
         Dim t1 As Double
@@ -130,14 +129,12 @@ Public Class Form1
         Dim Sfai As Double              '子午線弧長
         Dim S As Double                 '子午線弧長
         Dim fai1 As Double
-        Dim faiS As Double
         Dim NO As Double
 
         '子午線弧長計算
-        faiS = CalcS(fai)
         ' Target arc length is the arc from the equator to the origin latitude plus the northing
         ' with the m0 scale removed, both in metres.
-        S = faiS + x / m0
+        S = CalcS(fai) + x / m0
         fai1 = fai
 
         ' NO starts at 0, so the first test compares the origin latitude with 0. The loop
@@ -164,9 +161,7 @@ Public Class Form1
     ''' Prime vertical radius of curvature; equals a at the equator.
     ''' </summary>
     Private Function CalcN(ByVal fai As Double) As Double
-        Dim N As Double
-        N = a / Math.Sqrt(1 - (e1 ^ 2) * (Math.Sin(fai) ^ 2))
-        Return N
+        Return a / Math.Sqrt(1 - (e1 ^ 2) * (Math.Sin(fai) ^ 2))
     End Function
 
     ''' <summary>
@@ -343,11 +338,7 @@ Public Class Form1
     End Sub
 
     Private Sub 地図で選択(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim dr As DialogResult
-
-        dr = My.Forms.Dialog1.ShowDialog()
-
-        If dr = Windows.Forms.DialogResult.OK Then
+        If My.Forms.Dialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             ' The text must match a ComboBox1 item exactly, including the full-width leading space
             ' of zones Ⅰ to Ⅹ. Anything else clears the selection, and Calc then stops at its Case
