@@ -227,7 +227,7 @@ Public Class Form1
             d1 = CType(Math.Truncate(Lat), Int16)
             m1 = CType(Math.Truncate((Lat - d1) * 60.0), Int16)
             s1 = ((Lat - d1) * 60.0 - m1) * 60.0
-            Label8.Text = CType(d1, String) & "°" & Format(m1, "00") & "’" & Format(s1, "00.00") & Chr(&H8168)
+            Label8.Text = d1 & "°" & Format(m1, "00") & "’" & Format(s1, "00.00") & Chr(&H8168)
 
         Else
             Label8.Text = ""
@@ -243,7 +243,7 @@ Public Class Form1
             d1 = CType(Math.Truncate(Lon), Int16)
             m1 = CType(Math.Truncate((Lon - d1) * 60.0), Int16)
             s1 = CType(((Lon - d1) * 60.0 - m1) * 60.0, Single)
-            Label9.Text = CType(d1, String) & "°" & Format(m1, "00") & "’" & Format(s1, "00.00") & Chr(&H8168)
+            Label9.Text = d1 & "°" & Format(m1, "00") & "’" & Format(s1, "00.00") & Chr(&H8168)
 
         Else
             Label9.Text = ""
@@ -306,13 +306,13 @@ Public Class Form1
 
         ElseIf s.name = "ButM" Then
             url = "http://www.mapion.co.jp/c/f?&grp=all&uc=1&scl=70000" & "&nl=" & _
-                            CType(dy, String) & "/" & CType(dm, String) & "/" & Format(ds, "00.00") & _
-                            "&el=" & CType(gy, String) & "/" & CType(ge, String) & "/" & Format(gs, "00.00")
+                            dy & "/" & dm & "/" & Format(ds, "00.00") & _
+                            "&el=" & gy & "/" & ge & "/" & Format(gs, "00.00")
 
         ElseIf s.name = "ButGoo" Then
             'http://map.goo.ne.jp/map.php?MAP=E35.39.25.22N139.45.00.00
-            url = "http://map.goo.ne.jp/map.php?MAP=E" & CType(gy, String) & "." & CType(ge, String) & "." & CType(gs, String) & "N" & _
-                            CType(dy, String) & "." & CType(dm, String) & "." & CType(ds, String)
+            url = "http://map.goo.ne.jp/map.php?MAP=E" & gy & "." & ge & "." & gs & "N" & _
+                            dy & "." & dm & "." & ds
 
         End If
         Process.Start(url)
