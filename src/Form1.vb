@@ -129,7 +129,7 @@ Public Class Form1
         Dim Sfai As Double              '子午線弧長
         Dim S As Double                 '子午線弧長
         Dim fai1 As Double
-        Dim NO As Double
+        Dim fai0 As Double
 
         '子午線弧長計算
         ' Target arc length is the arc from the equator to the origin latitude plus the northing
@@ -137,20 +137,20 @@ Public Class Form1
         S = CalcS(fai) + x / m0
         fai1 = fai
 
-        ' NO starts at 0, so the first test compares the origin latitude with 0. The loop
+        ' fai0 starts at 0, so the first test compares the origin latitude with 0. The loop
         ' therefore runs at least once for every zone origin here, since all are 20° or more. It
         ' ends when two successive estimates differ by under 5e-14 rad.
-        Do Until (Math.Abs(fai1 - NO) < 0.00000000000005)
-            NO = fai1
-            Sfai = CalcS(NO)
+        Do Until (Math.Abs(fai1 - fai0) < 0.00000000000005)
+            fai0 = fai1
+            Sfai = CalcS(fai0)
             Dim F1 As Double
             Dim DF1 As Double
 
-            ' F1 is zero exactly when the arc length at NO equals S, so the step vanishes at the
+            ' F1 is zero exactly when the arc length at fai0 equals S, so the step vanishes at the
             ' solution.
-            F1 = 2 * (Sfai - S) * (1 - e1 ^ 2 * Math.Sin(NO) ^ 2) ^ (3.0 / 2.0)
-            DF1 = 3 * e1 ^ 2 * (Sfai - S) * Math.Sin(NO) * Math.Cos(NO) * (1 - e1 ^ 2 * Math.Sin(NO) ^ 2) ^ 0.5 - 2 * a * (1 - e1 ^ 2)
-            fai1 = NO + F1 / DF1
+            F1 = 2 * (Sfai - S) * (1 - e1 ^ 2 * Math.Sin(fai0) ^ 2) ^ (3.0 / 2.0)
+            DF1 = 3 * e1 ^ 2 * (Sfai - S) * Math.Sin(fai0) * Math.Cos(fai0) * (1 - e1 ^ 2 * Math.Sin(fai0) ^ 2) ^ 0.5 - 2 * a * (1 - e1 ^ 2)
+            fai1 = fai0 + F1 / DF1
         Loop
 
         Return fai1
@@ -266,27 +266,27 @@ Public Class Form1
 
     '■地図表示
     Private Sub 地図表示(ByVal s As System.Object, ByVal e As System.EventArgs) Handles ButY.Click, ButG.Click, ButM.Click, ButGoo.Click
-        Dim OP As xy
-        OP.x = CDbl(TextBox3.Text)
-        OP.y = CDbl(TextBox4.Text)
+        Dim latLon As xy
+        latLon.x = CDbl(TextBox3.Text)
+        latLon.y = CDbl(TextBox4.Text)
 
-        Dim dy As Int16
-        Dim dm As Int16
-        Dim ds As Single
+        Dim latD As Int16
+        Dim latM As Int16
+        Dim latS As Single
 
-        dy = CType(Math.Truncate(OP.x), Int16)
-        dm = CType(Math.Truncate((OP.x - dy) * 60.0), Int16)
+        latD = CType(Math.Truncate(latLon.x), Int16)
+        latM = CType(Math.Truncate((latLon.x - latD) * 60.0), Int16)
         ' Same degree, minute and second split as in 緯度経度入力; Mapion and goo take the parts
         ' separately.
-        ds = CType(((OP.x - dy) * 60.0 - dm) * 60.0, Single)
+        latS = CType(((latLon.x - latD) * 60.0 - latM) * 60.0, Single)
 
-        Dim gy As Double
-        Dim ge As Double
-        Dim gs As Double
+        Dim lonD As Double
+        Dim lonM As Double
+        Dim lonS As Double
 
-        gy = Math.Truncate(OP.y)
-        ge = Math.Truncate((OP.y - gy) * 60.0)
-        gs = ((OP.y - gy) * 60.0 - ge) * 60.0
+        lonD = Math.Truncate(latLon.y)
+        lonM = Math.Truncate((latLon.y - lonD) * 60.0)
+        lonS = ((latLon.y - lonD) * 60.0 - lonM) * 60.0
 
 
         Dim url As String = ""
@@ -306,13 +306,13 @@ Public Class Form1
 
         ElseIf s.name = "ButM" Then
             url = "http://www.mapion.co.jp/c/f?&grp=all&uc=1&scl=70000" & "&nl=" & _
-                            dy & "/" & dm & "/" & Format(ds, "00.00") & _
-                            "&el=" & gy & "/" & ge & "/" & Format(gs, "00.00")
+                            latD & "/" & latM & "/" & Format(latS, "00.00") & _
+                            "&el=" & lonD & "/" & lonM & "/" & Format(lonS, "00.00")
 
         ElseIf s.name = "ButGoo" Then
             'http://map.goo.ne.jp/map.php?MAP=E35.39.25.22N139.45.00.00
-            url = "http://map.goo.ne.jp/map.php?MAP=E" & gy & "." & ge & "." & gs & "N" & _
-                            dy & "." & dm & "." & ds
+            url = "http://map.goo.ne.jp/map.php?MAP=E" & lonD & "." & lonM & "." & lonS & "N" & _
+                            latD & "." & latM & "." & latS
 
         End If
         Process.Start(url)
